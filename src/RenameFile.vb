@@ -682,6 +682,11 @@ Public Class RenameFile
         Return s.Replace(s1, s2)
     End Function
     Private Sub TBreplace_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBreplace.TextChanged
+        Dim strtam As String = TBreplace.Text
+        For Each c As Char In invalidchars
+            strtam = strtam.Replace(c, "")
+        Next
+        TBreplace.Text = strtam
         newnames.Clear()
         lvreplace()
         loadlvsub()
@@ -828,6 +833,11 @@ Public Class RenameFile
         loadlvsub()
     End Sub
     Private Sub TBmarksymbols_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBmarksymbols.TextChanged
+        Dim strtam As String = TBmarksymbols.Text
+        For Each c As Char In invalidchars
+            strtam = strtam.Replace(c, "")
+        Next
+        TBmarksymbols.Text = strtam
         ' While the text ends in a space the user is still typing a separator. Recomputing now
         ' would let firstofwordupper trim that space out of the box.
         If (TBmarksymbols.Text.EndsWith(" ")) = False And RBmarksymbols.Checked Then
@@ -1020,7 +1030,7 @@ Public Class RenameFile
     End Sub
 
     Private Sub Buth1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buth1.Click
-        MessageBox.Show("a<=>0 , b<=>1 , ... , z<=>26")
+        MessageBox.Show("a<=>0 , b<=>1 , ... , z<=>25")
     End Sub
     'doi cai text chu thuong chu hoa
     Private Sub CBuppercase_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBuppercase.CheckedChanged
