@@ -298,8 +298,8 @@ Public Class RenameFile
         Dim i, j As Integer
         ' Every check starts from all rows checked and white.
         For Each item In LV.Items
-            item.Checked = True
             item.BackColor = Color.White
+            item.Checked = True
         Next
         ' New names are compared ignoring case, as Windows does. Both rows of a duplicate pair are
         ' unchecked and turned red. Only names within the list are compared.

@@ -160,6 +160,10 @@ Public Class RenameFileTests
         Assert.That(Checks(), [Is].EqualTo({False, False, True}))
         form.LV.Items(0).Checked = True
         Assert.That(form.LV.Items(0).Checked, [Is].False)
+        form.CbBaction.SelectedIndex = 15
+        form.Butcheck.PerformClick()
+        Assert.That(form.LV.Items.Cast(Of ListViewItem)().Select(Function(i) i.BackColor), [Is].EqualTo({Color.White, Color.White, Color.White}))
+        Assert.That(Checks(), [Is].EqualTo({True, True, True}))
     End Sub
 
     <Test>
