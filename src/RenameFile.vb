@@ -46,63 +46,63 @@ Public Class RenameFile
     End Sub
     'doi lai ngon ngu
     Sub loadlanguage()
-        Dim sr As IO.StreamReader = IO.File.OpenText(My.Application.Info.DirectoryPath & "\Language\" & language & ".txt")   'mo file text
-        Dim ob As Object    'object tam
-        'dinh vi den vung can doi ngon ngu
-        Do Until sr.ReadLine.ToUpper = "[RENAMEFILES]"
-        Loop
-        sr.ReadLine()
+        Using sr As IO.StreamReader = IO.File.OpenText(My.Application.Info.DirectoryPath & "\Language\" & language & ".txt")   'mo file text
+            Dim ob As Object    'object tam
+            'dinh vi den vung can doi ngon ngu
+            Do Until sr.ReadLine.ToUpper = "[RENAMEFILES]"
+            Loop
+            sr.ReadLine()
 
-        'an hinh thay doi ngon ngu
-        '===================================================================
-        CbBarea.Items.Clear()
-        ' Three area names, then 26 action names including the blank separators, so action indexes
-        ' stay as in the designer.
-        For i As Integer = 0 To 2
-            CbBarea.Items.Add(sr.ReadLine())
-        Next
+            'an hinh thay doi ngon ngu
+            '===================================================================
+            CbBarea.Items.Clear()
+            ' Three area names, then 26 action names including the blank separators, so action indexes
+            ' stay as in the designer.
+            For i As Integer = 0 To 2
+                CbBarea.Items.Add(sr.ReadLine())
+            Next
 
-        CbBaction.Items.Clear()
-        For i As Integer = 0 To 25
-            CbBaction.Items.Add(sr.ReadLine().Replace("{ENTER}", ""))
-        Next
-        ' One line per control in this order. {ENTER} becomes a line break here but is dropped for
-        ' the action list.
-        For Each ob In {Lbtext, Lblength, Lbindex, Lbreplace, GBfirstofwordupper, RBspace, RBothersymbols, RBmarksymbols, Lbbwc, CBuppercase, Lbpad, Lbaddstt, LV.Columns(0), LV.Columns(1), Butcheck, Lbnote1, Lbnote2, Lb1}
-            ob.text = sr.ReadLine.Replace("{ENTER}", vbNewLine)
-        Next
-        ' Both start panels share the same caption.
-        Lbbwn.Text = Lbbwc.Text
-        '===================================================================
-        'doi lai bon button general
-        Dim gw() As String = loadgeneralword()
-        ' Indexes count lines of the general section after the skipped line.
-        ButOK.Text = gw(13)
-        Butadd.Text = gw(5)
-        Butdel.Text = gw(6)
-        Butslall.Text = gw(7)
-        Butslnone.Text = gw(8)
+            CbBaction.Items.Clear()
+            For i As Integer = 0 To 25
+                CbBaction.Items.Add(sr.ReadLine().Replace("{ENTER}", ""))
+            Next
+            ' One line per control in this order. {ENTER} becomes a line break here but is dropped for
+            ' the action list.
+            For Each ob In {Lbtext, Lblength, Lbindex, Lbreplace, GBfirstofwordupper, RBspace, RBothersymbols, RBmarksymbols, Lbbwc, CBuppercase, Lbpad, Lbaddstt, LV.Columns(0), LV.Columns(1), Butcheck, Lbnote1, Lbnote2, Lb1}
+                ob.text = sr.ReadLine.Replace("{ENTER}", vbNewLine)
+            Next
+            ' Both start panels share the same caption.
+            Lbbwn.Text = Lbbwc.Text
+            '===================================================================
+            'doi lai bon button general
+            Dim gw() As String = loadgeneralword()
+            ' Indexes count lines of the general section after the skipped line.
+            ButOK.Text = gw(13)
+            Butadd.Text = gw(5)
+            Butdel.Text = gw(6)
+            Butslall.Text = gw(7)
+            Butslnone.Text = gw(8)
 
-        sr.Close()
+        End Using
     End Sub
     'ham load -general-
     Function loadgeneralword()
         Dim listgeneralword As New List(Of String)
-        Dim sr As IO.StreamReader = IO.File.OpenText(My.Application.Info.DirectoryPath & "\Language\" & language & ".txt")   'mo file text
-        'dinh vi den vung can doi ngon ngu
-        Do Until sr.ReadLine.ToUpper = "[GENERAL]"
-        Loop
-        sr.ReadLine()
-        Dim s1 As String
-        Dim kq As Integer
-        Do
-            s1 = sr.ReadLine()
-            ' Each line loses its first three characters. The END line is added too, as an empty
-            ' entry, before the loop stops.
-            listgeneralword.Add(s1.Substring(3))
-            kq += 1
-        Loop Until s1 = "END"
-        sr.Close()
+        Using sr As IO.StreamReader = IO.File.OpenText(My.Application.Info.DirectoryPath & "\Language\" & language & ".txt")   'mo file text
+            'dinh vi den vung can doi ngon ngu
+            Do Until sr.ReadLine.ToUpper = "[GENERAL]"
+            Loop
+            sr.ReadLine()
+            Dim s1 As String
+            Dim kq As Integer
+            Do
+                s1 = sr.ReadLine()
+                ' Each line loses its first three characters. The END line is added too, as an empty
+                ' entry, before the loop stops.
+                listgeneralword.Add(s1.Substring(3))
+                kq += 1
+            Loop Until s1 = "END"
+        End Using
         Return listgeneralword.ToArray
     End Function
     ' load panel theo lua chon loai doi ten
@@ -270,6 +270,9 @@ Public Class RenameFile
                 'stt 123
             Case 25
                 addstt123()
+                ' blank separator entries: the names stay as they are
+            Case Else
+                newnames.AddRange(names)
         End Select
         loadlvsub() 'load lai listview sub
     End Sub
@@ -403,9 +406,9 @@ Public Class RenameFile
                 Next
             Case 2  'tai lai names , lay phan extension
                 For Each item In LV.Items
-                    ' GetExtension returns the dot as well, e.g. ".txt"; Remove drops it so names
-                    ' holds "txt".
-                    names.Add(IO.Path.GetExtension(item.Text).Remove(0, 1))
+                    ' GetExtension returns the dot as well, e.g. ".txt"; TrimStart drops it so names
+                    ' holds "txt". A name without an extension gives "".
+                    names.Add(IO.Path.GetExtension(item.Text).TrimStart("."))
                 Next
         End Select
         loadlv()
@@ -740,8 +743,8 @@ Public Class RenameFile
     End Sub
     Sub lvfirstupper()
         For Each strtam In names
-            ' Example: "hELLO" gives "Hello".
-            newnames.Add(strtam(0).ToString.ToUpper & strtam.Substring(1).ToLower)
+            ' Example: "hELLO" gives "Hello". Mid leaves an empty part, e.g. of ".bashrc", empty.
+            newnames.Add(Mid(strtam, 1, 1).ToUpper & Mid(strtam, 2).ToLower)
         Next
     End Sub
 
@@ -755,8 +758,8 @@ Public Class RenameFile
     'ham xu ly doi ky tu dau cua tu thanh hoa
     Function firstofwordupper(ByVal s As String) As String
         Dim c() As Char = s.ToCharArray
-        ' The first character is always raised, whichever mode is chosen.
-        c(0) = c(0).ToString.ToUpper
+        ' The first character is always raised, whichever mode is chosen, if there is one.
+        If c.Length > 0 Then c(0) = c(0).ToString.ToUpper
         Dim i, j, k, m As Integer
         Dim astrtam As String
         If RBspace.Checked Then

@@ -123,6 +123,9 @@ Public Class RenameFileTests
         Add("b.txt", "a.md")
         Assert.That(shown, [Is].EquivalentTo({"a.md", "b.txt"}))
         Assert.That(Rows(), [Is].EqualTo({"a.md>new_a.md", "b.txt>new_b.txt"}))
+        form.CbBaction.SelectedIndex = 3
+        Add("c.txt")
+        Assert.That(Rows(), [Is].EqualTo({"a.md>a.md", "b.txt>b.txt", "c.txt>c.txt"}))
     End Sub
 
     <Test>
@@ -170,12 +173,12 @@ Public Class RenameFileTests
     Public Sub AreaLimitsTheActionToItsPart()
         Start()
         form.CbBaction.SelectedIndex = 15
-        Add("ab.txt", "c.md")
-        Assert.That(Previews(), [Is].EqualTo({"AB.txt", "C.md"}))
+        Add("ab.txt", "c.md", "README")
+        Assert.That(Previews(), [Is].EqualTo({"AB.txt", "C.md", "README"}))
         form.CbBarea.SelectedIndex = 0
-        Assert.That(Previews(), [Is].EqualTo({"AB.TXT", "C.MD"}))
+        Assert.That(Previews(), [Is].EqualTo({"AB.TXT", "C.MD", "README"}))
         form.CbBarea.SelectedIndex = 2
-        Assert.That(Previews(), [Is].EqualTo({"ab.TXT", "c.MD"}))
+        Assert.That(Previews(), [Is].EqualTo({"ab.TXT", "c.MD", "README."}))
     End Sub
 
     <Test>
@@ -242,29 +245,29 @@ Public Class RenameFileTests
     <Test>
     Public Sub ChangeCase()
         Start()
-        Add("aBcé.txt", "hELLO.txt")
+        Add("aBcé.txt", "hELLO.txt", ".x")
         form.CbBaction.SelectedIndex = 14
-        Assert.That(Previews(), [Is].EqualTo({"abcé.txt", "hello.txt"}))
+        Assert.That(Previews(), [Is].EqualTo({".x", "abcé.txt", "hello.txt"}))
         form.CbBaction.SelectedIndex = 15
-        Assert.That(Previews(), [Is].EqualTo({"ABCÉ.txt", "HELLO.txt"}))
+        Assert.That(Previews(), [Is].EqualTo({".x", "ABCÉ.txt", "HELLO.txt"}))
         form.CbBaction.SelectedIndex = 16
-        Assert.That(Previews(), [Is].EqualTo({"Abcé.txt", "Hello.txt"}))
+        Assert.That(Previews(), [Is].EqualTo({".x", "Abcé.txt", "Hello.txt"}))
         form.CbBaction.SelectedIndex = 18
-        Assert.That(Previews(), [Is].EqualTo({"AbCé.txt", "Hello.txt"}))
+        Assert.That(Previews(), [Is].EqualTo({".x", "AbCé.txt", "Hello.txt"}))
     End Sub
 
     <Test>
     Public Sub FirstLetterOfEachWordAfterSpacesSymbolsOrMarks()
         Start()
-        Add("my file_x-y.txt", "a1b.txt")
+        Add("my file_x-y.txt", "a1b.txt", ".x")
         form.CbBaction.SelectedIndex = 17
-        Assert.That(Previews(), [Is].EqualTo({"A1b.txt", "My File_x-y.txt"}))
+        Assert.That(Previews(), [Is].EqualTo({".x", "A1b.txt", "My File_x-y.txt"}))
         form.RBothersymbols.PerformClick()
-        Assert.That(Previews(), [Is].EqualTo({"A1B.txt", "My File_X-Y.txt"}))
+        Assert.That(Previews(), [Is].EqualTo({".x", "A1B.txt", "My File_X-Y.txt"}))
         form.RBmarksymbols.PerformClick()
         form.TBmarksymbols.Text = " _  -"
         Assert.That(form.TBmarksymbols.Text, [Is].EqualTo("_ -"))
-        Assert.That(Previews(), [Is].EqualTo({"A1b.txt", "My file_X-Y.txt"}))
+        Assert.That(Previews(), [Is].EqualTo({".x", "A1b.txt", "My file_X-Y.txt"}))
     End Sub
 
     <Test>
