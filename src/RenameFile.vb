@@ -465,17 +465,22 @@ Public Class RenameFile
     End Sub
     'OK
     Private Sub ButOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButOK.Click
-        For Each item In LV.Items
-            If item.Checked Then    'chi rename nhung muc check
-                ' Every item is renamed inside the one folder held in dir, so all listed files
-                ' must sit in the folder of the last add. An exception here stops the loop, and
-                ' items already renamed keep their new text.
-                rename(dir, item.Text, item.SubItems(1).Text)
-                ' The row now shows the name on disk, so the loadnames that follows works from the
-                ' renamed files.
-                item.Text = item.SubItems(1).Text   'cho cai ten moi vao ten hien thoi
-            End If
-        Next
+        Try
+            For Each item In LV.Items
+                If item.Checked Then    'chi rename nhung muc check
+                    ' Every item is renamed inside the one folder held in dir, so all listed files
+                    ' must sit in the folder of the last add. An exception here, e.g. a new name
+                    ' that is taken, stops the loop and is shown; items already renamed keep their
+                    ' new text.
+                    rename(dir, item.Text, item.SubItems(1).Text)
+                    ' The row now shows the name on disk, so the loadnames that follows works from the
+                    ' renamed files.
+                    item.Text = item.SubItems(1).Text   'cho cai ten moi vao ten hien thoi
+                End If
+            Next
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
         loadnames() 'load lai cai names
     End Sub
 

@@ -343,5 +343,9 @@ Public Class RenameFileTests
         form.Butslall.PerformClick()
         form.ButOK.PerformClick()
         Assert.That(IO.Directory.GetFiles(folder).Select(AddressOf IO.Path.GetFileName), [Is].EquivalentTo({"A_2.txt", "b_2.txt"}))
+        IO.File.WriteAllText(IO.Path.Combine(folder, "A_2_2.txt"), "")
+        form.ButOK.PerformClick()
+        Assert.That(boxes, [Is].EqualTo(1))
+        Assert.That(IO.Directory.GetFiles(folder).Select(AddressOf IO.Path.GetFileName), [Is].EquivalentTo({"A_2.txt", "b_2.txt", "A_2_2.txt"}))
     End Sub
 End Class
