@@ -94,13 +94,11 @@ Public Class RenameFile
             Loop
             sr.ReadLine()
             Dim s1 As String
-            Dim kq As Integer
             Do
                 s1 = sr.ReadLine()
                 ' Each line loses its first three characters. The END line is added too, as an empty
                 ' entry, before the loop stops.
                 listgeneralword.Add(s1.Substring(3))
-                kq += 1
             Loop Until s1 = "END"
         End Using
         Return listgeneralword.ToArray
