@@ -412,7 +412,7 @@ Public Class RenameFile
         loadlv()
     End Sub
     'thay doi do dai o nhieu lua chon
-    Private Sub NUDlength_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NUDlength.ValueChanged, NUDlength.ValueChanged
+    Private Sub NUDlength_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NUDlength.ValueChanged
         newnames.Clear()    'load lai note names vi newname thay doi
         Select Case CbBaction.SelectedIndex
             'del at beginning
