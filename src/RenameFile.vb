@@ -699,9 +699,9 @@ Public Class RenameFile
     End Sub
     'ham validate
     Private Sub TB_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TBtext.KeyPress, TBreplace.KeyPress, TBwith.KeyPress, TBmarksymbols.KeyPress, TBaddstt.KeyPress
-        ' Code 8 is Backspace, which must pass. Pasted characters never reach KeyPress and are
+        ' Backspace must pass. Pasted characters never reach KeyPress and are
         ' stripped in the TextChanged handlers.
-        If Asc(e.KeyChar) <> 8 Then 'chap nhan nut back space
+        If e.KeyChar <> ControlChars.Back Then 'chap nhan nut back space
             If containinvalidchar(e.KeyChar) Then
                 e.KeyChar = ""
             End If
@@ -996,7 +996,7 @@ Public Class RenameFile
             kq1 = "a"
             kq2 = "z"
         End If
-        If Asc(e.KeyChar) <> 8 Then
+        If e.KeyChar <> ControlChars.Back Then
             If e.KeyChar < kq1 Or e.KeyChar > kq2 Then
                 e.KeyChar = ""
             End If
