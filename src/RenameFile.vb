@@ -1024,7 +1024,7 @@ Public Class RenameFile
         If strtam = "" Then
             strtam = kq1
         End If
-        TBbwc.Text = (strtam)
+        TBbwc.Text = strtam
         newnames.Clear()
         Select Case CbBaction.SelectedIndex
             Case 22
